@@ -23,6 +23,65 @@ Public Class MainForm
         AddHandler btnUp.Click, AddressOf btnUp_Click
         AddHandler btnRight.Click, AddressOf btnRight_Click
     End Sub
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.LoadLanguage(Lang)
+        ' The dialogs open where they were last used, once a folder has been kept.
+        If My.Settings.OpenFileDial <> "" Then OpenFileDialogg = My.Settings.OpenFileDial
+        If My.Settings.SaveFileDial <> "" Then SaveFileDialogg = My.Settings.SaveFileDial
+    End Sub
+
+    Private Sub pbMain_LoadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        ' Zoom waits for the picture that pbMain loads from ImageLocation.
+        SettingsMod.ImgLoadComplete = True
+        btnZoomIn.Enabled = True
+        btnZoomOut.Enabled = True
+    End Sub
+
+    Private Sub btnBlue_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.Marker = My.Resources.BlueMarker
+        pbMain.Invalidate()
+    End Sub
+
+    Private Sub btnRed_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.Marker = My.Resources.RedMarker
+        pbMain.Invalidate()
+    End Sub
+
+    Private Sub btnWhite_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.Marker = My.Resources.YellowMarker
+        pbMain.Invalidate()
+    End Sub
+
+    Private Sub btnBlack_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.Marker = My.Resources.BlackMarker
+        pbMain.Invalidate()
+    End Sub
+
+    ' The arrow buttons move the marker one pixel, and the preview follows.
+    Private Sub btnLeft_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.MarkerLocation.X -= 1
+        pbMain.Invalidate()
+        Call CreatePreview()
+    End Sub
+
+    Private Sub btnDown_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.MarkerLocation.Y += 1
+        pbMain.Invalidate()
+        Call CreatePreview()
+    End Sub
+
+    Private Sub btnUp_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.MarkerLocation.Y -= 1
+        pbMain.Invalidate()
+        Call CreatePreview()
+    End Sub
+
+    Private Sub btnRight_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SettingsMod.MarkerLocation.X += 1
+        pbMain.Invalidate()
+        Call CreatePreview()
+    End Sub
+
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The folders remembered from the open and save dialogs only persist once this runs.
         My.Settings.Save()
