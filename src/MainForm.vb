@@ -200,7 +200,7 @@ Public Class MainForm
                 btnUp.Enabled = True
                 btnRight.Enabled = True
                 ' Resetting the zoom to 1 makes the next zoom step scale from full size.
-                SettingsMod.Zoomer.Value = "1,00"
+                SettingsMod.Zoomer.Value = 1
                 pbMain.Focus()
             End If
         End If
@@ -230,7 +230,7 @@ Public Class MainForm
                 ' and the failure path, so an error never leaves them stuck.
                 btnZoomOut.Enabled = False
                 btnZoomIn.Enabled = False
-                SettingsMod.Zoomer.Value -= "0,01"
+                SettingsMod.Zoomer.Value -= 0.01D
                 ' Each step rescales from originalImage, so the scale is absolute and repeated
                 ' steps do not compound resampling loss.
                 SettingsMod.currentImage = SettingsMod.originalImage
@@ -263,7 +263,7 @@ Public Class MainForm
             Try
                 btnZoomOut.Enabled = False
                 btnZoomIn.Enabled = False
-                SettingsMod.Zoomer.Value += "0,01"
+                SettingsMod.Zoomer.Value += 0.01D
                 SettingsMod.currentImage = SettingsMod.originalImage
                 Dim sSize As String = SettingsMod.Zoomer.Value.ToString.Replace(",", ".")
                 Dim Size As Double = Val(sSize)
