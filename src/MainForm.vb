@@ -184,7 +184,7 @@ Public Class MainForm
     Private Sub btnOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFile.Click
         OpenPicture.Title = SettingsMod.openMsg
         OpenPicture.InitialDirectory = OpenFileDialogg
-        OpenPicture.ShowDialog()
+        If OpenPicture.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If OpenPicture.FileName.Length > 0 Then
             If My.Computer.FileSystem.FileExists(OpenPicture.FileName) Then
                 ' The image is loaded twice so that rotating originalImage leaves orgImgRotation
