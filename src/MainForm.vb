@@ -154,7 +154,12 @@ Public Class MainForm
             ' Parts of the rectangle that fall outside the image stay transparent in the new
             ' bitmap.
             PreviewGrahics.DrawImage(fullimg, 0, 0, rect, GraphicsUnit.Pixel)
+            PreviewGrahics.Dispose()
+            fullimg.Dispose()
+            Dim shownPreview As Image = pbPreview.Image
             pbPreview.Image = PreviewImg.Clone
+            PreviewImg.Dispose()
+            If shownPreview IsNot Nothing Then shownPreview.Dispose()
         Catch ex As Exception
 
         End Try
@@ -187,10 +192,14 @@ Public Class MainForm
         If OpenPicture.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If OpenPicture.FileName.Length > 0 Then
             If My.Computer.FileSystem.FileExists(OpenPicture.FileName) Then
+                ' The pictures of the last open are released once the new ones have loaded.
+                Dim lastImage As Image = SettingsMod.originalImage, lastRotation As Image = SettingsMod.orgImgRotation
                 ' The image is loaded twice so that rotating originalImage leaves orgImgRotation
                 ' untouched for the Original command.
                 SettingsMod.originalImage = Image.FromFile(OpenPicture.FileName)
                 SettingsMod.orgImgRotation = Image.FromFile(OpenPicture.FileName)
+                If lastImage IsNot Nothing Then lastImage.Dispose()
+                If lastRotation IsNot Nothing Then lastRotation.Dispose()
                 pbMain.ImageLocation = OpenPicture.FileName
                 OpenFileDialogg = System.IO.Path.GetDirectoryName(OpenPicture.FileName)
                 My.Settings.OpenFileDial = OpenFileDialogg
@@ -244,9 +253,13 @@ Public Class MainForm
                 ' Drawing one pixel beyond the target size makes the scaled copy reach the last
                 ' row and column. The excess is clipped.
                 newGraph.DrawImage(OrgImage, 0, 0, newImg.Width + 1, newImg.Height + 1)
+                newGraph.Dispose()
+                OrgImage.Dispose()
                 SettingsMod.screenImageWidth = newImg.Width
                 SettingsMod.screenImageHeight = newImg.Height
+                Dim shownImg As Image = pbMain.Image
                 pbMain.Image = newImg
+                shownImg.Dispose()
                 btnZoomOut.Enabled = True
                 btnZoomIn.Enabled = True
                 Call CreatePreview()
@@ -271,9 +284,13 @@ Public Class MainForm
                 Dim newImg As New Bitmap(CInt(OrgImage.Width * Size), CInt(OrgImage.Height * Size))
                 Dim newGraph As Graphics = Graphics.FromImage(newImg)
                 newGraph.DrawImage(OrgImage, 0, 0, newImg.Width + 1, newImg.Height + 1)
+                newGraph.Dispose()
+                OrgImage.Dispose()
                 SettingsMod.screenImageWidth = newImg.Width
                 SettingsMod.screenImageHeight = newImg.Height
+                Dim shownImg As Image = pbMain.Image
                 pbMain.Image = newImg
+                shownImg.Dispose()
                 btnZoomOut.Enabled = True
                 btnZoomIn.Enabled = True
                 Call CreatePreview()

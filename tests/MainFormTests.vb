@@ -152,8 +152,14 @@ Public Class MainFormTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
         Start()
         OpenPicture(Picture)
+        Dim shown As Image = Form.pbMain.Image
         Mouse("MouseWheel", 0, 0, -120)
         Assert.Equal(New Size(792, 594), Form.pbMain.Image.Size)
+        ' Each step releases the pictures that it replaces.
+        Dim preview As Image = Form.pbPreview.Image
+        Mouse("MouseWheel", 0, 0, 120)
+        Assert.Throws(Of ArgumentException)(Function() shown.Width)
+        Assert.Throws(Of ArgumentException)(Function() preview.Width)
         OpenPicture(Picture)
         Form.btnZoomIn.PerformClick()
         Assert.Equal(New Size(808, 606), Form.pbMain.Image.Size)
