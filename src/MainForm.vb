@@ -16,7 +16,7 @@ Public Class MainForm
         AddHandler pbMain.LoadCompleted, AddressOf pbMain_LoadCompleted
         AddHandler btnBlue.Click, AddressOf btnBlue_Click
         AddHandler btnRed.Click, AddressOf btnRed_Click
-        AddHandler btnYellow.Click, AddressOf btnWhite_Click
+        AddHandler btnYellow.Click, AddressOf btnYellow_Click
         AddHandler btnBlack.Click, AddressOf btnBlack_Click
         AddHandler btnLeft.Click, AddressOf btnLeft_Click
         AddHandler btnDown.Click, AddressOf btnDown_Click
@@ -47,7 +47,7 @@ Public Class MainForm
         pbMain.Invalidate()
     End Sub
 
-    Private Sub btnWhite_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnYellow_Click(ByVal sender As Object, ByVal e As EventArgs)
         SettingsMod.Marker = My.Resources.YellowMarker
         pbMain.Invalidate()
     End Sub
