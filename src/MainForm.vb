@@ -87,18 +87,18 @@ Public Class MainForm
         My.Settings.Save()
     End Sub
 
-    Private Sub picCanvas_Paint(ByVal sender As Object, _
+    Private Sub pbMain_Paint(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.PaintEventArgs) _
         Handles pbMain.Paint
         ' Draw the marker at its current position.
         e.Graphics.DrawImage(SettingsMod.Marker, SettingsMod.MarkerLocation)
     End Sub
 
-    Private Sub picCanvas_MouseDown(ByVal sender As Object, _
+    Private Sub pbMain_MouseDown(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.MouseEventArgs) _
         Handles pbMain.MouseDown
         ' See if we are clicking over the marker.
-        If PointIsOverPicture(e.X, e.Y) Then
+        If PointIsOverMarker(e.X, e.Y) Then
             SettingsMod.Dragging = True
             ' Storing the grab offset keeps the marker from jumping to the cursor. For example, a
             ' marker at (100,50) clicked at (110,60) gives an offset of (-10,-10), and the mouse
@@ -109,7 +109,7 @@ Public Class MainForm
     End Sub
 
 
-    Private Sub picCanvas_MouseMove(ByVal sender As Object, _
+    Private Sub pbMain_MouseMove(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.MouseEventArgs) _
         Handles pbMain.MouseMove
         If SettingsMod.Dragging Then
@@ -122,7 +122,7 @@ Public Class MainForm
         Else
             ' Set appropriate cursor.
             Dim desired_cursor As Cursor = Cursors.Default
-            If PointIsOverPicture(e.X, e.Y) Then
+            If PointIsOverMarker(e.X, e.Y) Then
                 desired_cursor = Cursors.Hand
             End If
             ' The cursor is reassigned only when it changes, not on every move.
@@ -132,7 +132,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub picCanvas_MouseUp(ByVal sender As Object, _
+    Private Sub pbMain_MouseUp(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.MouseEventArgs) _
         Handles pbMain.MouseUp
         SettingsMod.Dragging = False
@@ -165,7 +165,7 @@ Public Class MainForm
         End Try
     End Sub
     ' See if this point is over the marker.
-    Private Function PointIsOverPicture(ByVal x As Integer, _
+    Private Function PointIsOverMarker(ByVal x As Integer, _
         ByVal y As Integer) As Boolean
         ' See if the point is outside the marker's bounds.
         If (x < SettingsMod.MarkerLocation.Left) OrElse _
