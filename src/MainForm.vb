@@ -1,8 +1,8 @@
 Public Class MainForm
 
     Private FileNameSave As String
-    Public OpenFileDialogg As String = My.Computer.FileSystem.SpecialDirectories.MyPictures
-    Public SaveFileDialogg As String = My.Computer.FileSystem.SpecialDirectories.Desktop
+    Public OpenFolder As String = My.Computer.FileSystem.SpecialDirectories.MyPictures
+    Public SaveFolder As String = My.Computer.FileSystem.SpecialDirectories.Desktop
     Private Lang As String = "English"
 
     Public Sub New()
@@ -26,8 +26,8 @@ Public Class MainForm
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs)
         SettingsMod.LoadLanguage(Lang)
         ' The dialogs open where they were last used, once a folder has been kept.
-        If My.Settings.OpenFileDial <> "" Then OpenFileDialogg = My.Settings.OpenFileDial
-        If My.Settings.SaveFileDial <> "" Then SaveFileDialogg = My.Settings.SaveFileDial
+        If My.Settings.OpenFileDial <> "" Then OpenFolder = My.Settings.OpenFileDial
+        If My.Settings.SaveFileDial <> "" Then SaveFolder = My.Settings.SaveFileDial
     End Sub
 
     Private Sub pbMain_LoadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
@@ -188,7 +188,7 @@ Public Class MainForm
 
     Private Sub btnOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFile.Click
         OpenPicture.Title = SettingsMod.openMsg
-        OpenPicture.InitialDirectory = OpenFileDialogg
+        OpenPicture.InitialDirectory = OpenFolder
         If OpenPicture.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If OpenPicture.FileName.Length > 0 Then
             If My.Computer.FileSystem.FileExists(OpenPicture.FileName) Then
@@ -201,8 +201,8 @@ Public Class MainForm
                 If lastImage IsNot Nothing Then lastImage.Dispose()
                 If lastRotation IsNot Nothing Then lastRotation.Dispose()
                 pbMain.ImageLocation = OpenPicture.FileName
-                OpenFileDialogg = System.IO.Path.GetDirectoryName(OpenPicture.FileName)
-                My.Settings.OpenFileDial = OpenFileDialogg
+                OpenFolder = System.IO.Path.GetDirectoryName(OpenPicture.FileName)
+                My.Settings.OpenFileDial = OpenFolder
                 pbPreview.Image = Nothing
                 btnLeft.Enabled = True
                 btnDown.Enabled = True
@@ -306,11 +306,11 @@ Public Class MainForm
     End Sub
     Public Sub CreateSaveWallpaper()
         SavePicsDialog.Title = SettingsMod.saveMsg
-        SavePicsDialog.InitialDirectory = SaveFileDialogg
+        SavePicsDialog.InitialDirectory = SaveFolder
         If SavePicsDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             FileNameSave = SavePicsDialog.FileName + SavePicsDialog.DefaultExt
-            SaveFileDialogg = System.IO.Path.GetDirectoryName(FileNameSave)
-            My.Settings.SaveFileDial = SaveFileDialogg
+            SaveFolder = System.IO.Path.GetDirectoryName(FileNameSave)
+            My.Settings.SaveFileDial = SaveFolder
             SaveFile()
         End If
     End Sub

@@ -81,7 +81,7 @@ Public Class MainFormTests
                                End Sub
         Call New App.MyApplication().Run(New String() {})
         Assert.Equal("Abrir Foto", Form.btnOpenFile.Text)
-        Assert.Equal(Folder, Form.OpenFileDialogg)
+        Assert.Equal(Folder, Form.OpenFolder)
         Assert.All(Form.ToolStrip1.Items.OfType(Of ToolStripButton)(), Sub(b) Assert.NotNull(b.Image))
         Assert.True(donateShown)
         Assert.False(Form.btnZoomIn.Enabled)
@@ -244,7 +244,7 @@ Public Class MainFormTests
         Dispose()
         Start()
         Assert.Equal("Abrir Foto", Form.btnOpenFile.Text)
-        Assert.Equal(Folder, Form.OpenFileDialogg)
-        Assert.Equal(Folder, Form.SaveFileDialogg)
+        Assert.Equal(Folder, Form.OpenFolder)
+        Assert.Equal(Folder, Form.SaveFolder)
     End Sub
 End Class
