@@ -150,11 +150,11 @@ Public Class MainForm
             'Actual image height
             Dim fullimg As New Bitmap(pbMain.Image, pbMain.Image.Width, pbMain.Image.Height)
             Dim PreviewImg As New Bitmap(SettingsMod.Marker.Width, SettingsMod.Marker.Height)
-            Dim PreviewGrahics As Graphics = Graphics.FromImage(PreviewImg)
+            Dim PreviewGraphics As Graphics = Graphics.FromImage(PreviewImg)
             ' Parts of the rectangle that fall outside the image stay transparent in the new
             ' bitmap.
-            PreviewGrahics.DrawImage(fullimg, 0, 0, rect, GraphicsUnit.Pixel)
-            PreviewGrahics.Dispose()
+            PreviewGraphics.DrawImage(fullimg, 0, 0, rect, GraphicsUnit.Pixel)
+            PreviewGraphics.Dispose()
             fullimg.Dispose()
             Dim shownPreview As Image = pbPreview.Image
             pbPreview.Image = PreviewImg.Clone
@@ -336,13 +336,13 @@ Public Class MainForm
     End Sub
 
     Private Sub btnBackColor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBackColor.Click
-        Dim BackColor As New ColorDialog
+        Dim BackColorDialog As New ColorDialog
         ' The dialog opens on the current preview colour, and the choice applies to both picture
         ' boxes.
-        BackColor.Color = pbPreview.BackColor
-        If BackColor.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            pbMain.BackColor = BackColor.Color
-            pbPreview.BackColor = BackColor.Color
+        BackColorDialog.Color = pbPreview.BackColor
+        If BackColorDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            pbMain.BackColor = BackColorDialog.Color
+            pbPreview.BackColor = BackColorDialog.Color
         End If
 
     End Sub
