@@ -157,8 +157,7 @@ Public Class MainForm
             PreviewGraphics.Dispose()
             fullimg.Dispose()
             Dim shownPreview As Image = pbPreview.Image
-            pbPreview.Image = PreviewImg.Clone
-            PreviewImg.Dispose()
+            pbPreview.Image = PreviewImg
             If shownPreview IsNot Nothing Then shownPreview.Dispose()
         Catch ex As Exception
 
